@@ -110,15 +110,49 @@ Public Class PageTests
     <Fact>
     Public Sub ClearEmptiesTheListAndPutsNamesCodesAndDatesBack()
         Dim code As String = NewCode(), hoCode As String = NewCode()
-        AddBooking(hoCode, Date.Today.AddHours(8), "Equipment Patient", "EQ", code)
+        AddBooking(hoCode, Date.Today.AddHours(8), "Anaesthesia Patient", "AN", code)
         Dim site As New SiteClient()
-        site.SignInAndOpen("U1", hoCode, "?CalFrom=TH")
-        site.Post("__EVENTTARGET", "btnSearch", "hdnCode", code, "hdntype", "EQ", "txtEQName", "Test Arm", "hdnEQCode", code, "txtFrom", Day(-1))
-        Assert.NotEmpty(site.Row("Equipment Patient"))
+        site.SignInAndOpen("U1", hoCode, "?CalFrom=EMR&TBC_TYPE=AN")
+        site.Post("__EVENTTARGET", "btnSearch", "hdnCode", code, "hdntype", "AN", "txtANSName", "Test Name", "hdnANSCode", code, "txtFrom", Day(-1))
+        Assert.NotEmpty(site.Row("Anaesthesia Patient"))
 
         site.Post("__EVENTTARGET", "btnClear")
         Assert.DoesNotContain("RwData", site.Html)
-        Assert.Equal({"", "", Day(0), Day(7)}, {site.Value("txtEQName"), site.Value("hdnEQCode"), site.Value("txtFrom"), site.Value("txtTo")}.Select(Function(value) If(value, "")))
+        Assert.Equal({"", "", Day(0), Day(7)}, {site.Value("txtANSName"), site.Value("hdnANSCode"), site.Value("txtFrom"), site.Value("txtTo")}.Select(Function(value) If(value, "")))
+    End Sub
+
+    <Fact>
+    Public Sub TheNameBoxesOfferTheMatchingNamesOfTheirTypeOnly()
+        Dim name As String = NewCode()
+        Scalar("INSERT INTO doctor VALUES (@p0, @p1, 'SR', 'Urology'), (@p2, @p3, 'AN', 'Anaesthesiology')", name & "S", name & " Surgeon", name & "A", name & " Anaesthetist")
+        Dim nurse As Object = Scalar("INSERT INTO nurse (nr_name) VALUES (@p0) RETURNING nr_slno", name & " Nurse")
+        Scalar("INSERT INTO equipment VALUES (@p0, @p1), (@p2, @p3)", name & "E", name & " Arm", NewCode(), "Other " & name)
+        Dim site As New SiteClient()
+        site.SignInAndOpen("U1", "H1", "?CalFrom=TH")
+
+        Dim names As String = "/Theatre/ResourceNames.ashx?term=" & name.ToLowerInvariant() & "&type="
+        Assert.Equal("[{""label"":""" & name & " Surgeon"",""code"":""" & name & "S"",""speciality"":""Urology""}]", site.Fetch(names & "SR"))
+        Assert.Equal("[{""label"":""" & name & " Anaesthetist"",""code"":""" & name & "A"",""speciality"":""Anaesthesiology""}]", site.Fetch(names & "AN"))
+        Assert.Equal("[{""label"":""" & name & " Nurse"",""code"":""" & nurse.ToString() & """,""speciality"":""""}]", site.Fetch(names & "CN"))
+        Assert.Equal("[{""label"":""" & name & " Arm"",""code"":""" & name & "E"",""speciality"":""""}]", site.Fetch(names & "EQ"))
+    End Sub
+
+    <Fact>
+    Public Sub SearchWithAPickedNameListsThatResourcesBookings()
+        Dim surgeon As String = NewCode(), equipment As String = NewCode(), hoCode As String = NewCode()
+        AddBooking(hoCode, Date.Today.AddHours(8), "Picked Surgeon Patient", "SR", surgeon, "EQ", NewCode())
+        AddBooking(hoCode, Date.Today.AddHours(9), "Picked Equipment Patient", "EQ", equipment, "SR", NewCode())
+        Dim site As New SiteClient()
+
+        site.SignInAndOpen("U1", hoCode, "?CalFrom=EMR&TBC_TYPE=SR")
+        site.Post("__EVENTTARGET", "btnSearch", "hdnCode", surgeon, "hdntype", "SR", "txtName", "Test Surgeon")
+        Assert.NotEmpty(site.Row("Picked Surgeon Patient"))
+        Assert.DoesNotContain("Picked Equipment Patient", site.Html)
+
+        site.Open("?CalFrom=TH")
+        site.Post("__EVENTTARGET", "btnSearch", "hdnCode", equipment, "hdntype", "EQ", "txtEQName", "Test Arm", "hdnEQCode", equipment)
+        Assert.NotEmpty(site.Row("Picked Equipment Patient"))
+        Assert.DoesNotContain("Picked Surgeon Patient", site.Html)
     End Sub
 
     <Fact>

@@ -26,7 +26,11 @@ Public Class SiteClient
 
     Public Function Open(ByVal query As String) As String
         _query = query
-        Return Read(_client.GetAsync(PagePath & query))
+        Return Fetch(PagePath & query)
+    End Function
+
+    Public Function Fetch(ByVal path As String) As String
+        Return Read(_client.GetAsync(path))
     End Function
 
     ''' <summary>Posts the form back as a browser does, with its fields (no boxes ticked) and the given name, value pairs.</summary>

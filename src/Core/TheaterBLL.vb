@@ -56,6 +56,22 @@ Namespace Cylaza.Sysatro.CAS.Core
             Return Fill(command)
         End Function
 
+        ''' <summary>The doctors (SR surgeons, AN anaesthetists), nurses (SN, CN) or equipment (EQ) of the type whose name
+        ''' starts with prefix, any case: code, name and speciality.</summary>
+        Public Function GetResourceNames(ByVal type As String, ByVal prefix As String) As DataTable
+            Dim command As New NpgsqlCommand(
+                "SELECT do_code AS code, do_name AS name, do_speciality AS speciality FROM doctor " &
+                "WHERE do_type = @type AND starts_with(lower(do_name), lower(@prefix)) " &
+                "UNION ALL SELECT nr_slno::text, nr_name, '' FROM nurse " &
+                "WHERE @type IN ('SN', 'CN') AND starts_with(lower(nr_name), lower(@prefix)) " &
+                "UNION ALL SELECT eq_code, eq_name, '' FROM equipment " &
+                "WHERE @type = 'EQ' AND starts_with(lower(eq_name), lower(@prefix)) " &
+                "ORDER BY name")
+            command.Parameters.AddWithValue("type", type)
+            command.Parameters.AddWithValue("prefix", prefix)
+            Return Fill(command)
+        End Function
+
         ''' <summary>Stores each listed booking line approved, by whom and when, in one transaction; False when it could not.</summary>
         Public Function UpdateSurgeryApprovalMarking(ByVal values As THApprovalDTO) As Boolean
             Using connection As NpgsqlConnection = Connect()
