@@ -16,8 +16,8 @@ Public Class PageTests
         Dim surgeon As String = NewCode(), anaesthetist As String = NewCode(), hoCode As String = NewCode()
         Dim scheduled As Date = Date.Today.AddDays(2).AddHours(9.25)
         AddBooking(hoCode, scheduled, "Surgeon Patient", "SR", surgeon)
-        Dim planned As Integer = AddBooking(hoCode, scheduled, "Anaesthetist Patient", "AN", anaesthetist)
-        Scalar("UPDATE theatre_booking SET tb_emergency = 'N' WHERE tb_slno = @p0", planned)
+        Dim planned As Integer = AddBooking(hoCode, scheduled, "Anaesthetist O'Patient <b>", "AN", anaesthetist)
+        Scalar("UPDATE theatre_booking SET tb_emergency = 'N', tb_surgery = '<i>Hip</i>' WHERE tb_slno = @p0", planned)
         Dim site As New SiteClient()
 
         site.SignInAndOpen("U1", hoCode, "?CalFrom=EMR&DO_CODE=" & surgeon & "&TBC_TYPE=SR")
@@ -29,7 +29,9 @@ Public Class PageTests
         Assert.Matches("Hernia repair .*<img style='display:block;float: right;'", row)
 
         site.Open("?CalFrom=EMR&DO_CODE=" & anaesthetist & "&TBC_TYPE=AN")
-        Assert.Contains("<img style='display:none;'", site.Row("Anaesthetist Patient"))
+        Dim plannedRow As String = site.Row("Anaesthetist O&#39;Patient &lt;b&gt;")
+        Assert.Contains("<img style='display:none;'", plannedRow)
+        Assert.Matches(">\s*Anaesthetist O&#39;Patient &lt;b&gt;\s*<.*>\s*&lt;i&gt;Hip&lt;/i&gt;\s*<", Regex.Replace(plannedRow, "\s+", " "))
         Assert.DoesNotContain("Surgeon Patient", site.Html)
     End Sub
 

@@ -660,8 +660,8 @@ Namespace ASP
         Public Sub __DataBind__control26(sender As Object, e As EventArgs)
             Dim literal As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             Dim item As RepeaterItem = CType(literal.BindingContainer, RepeaterItem)
-            literal.SetDataBoundString(0, Convert.ToString(item.DataItem("PatientName"), CultureInfo.CurrentCulture))
-            literal.SetDataBoundString(1, Convert.ToString(item.DataItem("PatientName"), CultureInfo.CurrentCulture))
+            literal.SetDataBoundString(0, System.Web.HttpUtility.HtmlEncode(Convert.ToString(item.DataItem("PatientName"), CultureInfo.CurrentCulture)))
+            literal.SetDataBoundString(1, System.Web.HttpUtility.HtmlEncode(Convert.ToString(item.DataItem("PatientName"), CultureInfo.CurrentCulture)))
             literal.SetDataBoundString(2, Convert.ToString(item.DataItem("ptSex") + " /", CultureInfo.CurrentCulture))
             literal.SetDataBoundString(3, Convert.ToString(IIf(item.DataItem("PTN_YEARAGE") = 0, "", item.DataItem("PTN_YEARAGE")), CultureInfo.CurrentCulture))
             literal.SetDataBoundString(4, Convert.ToString(IIf(item.DataItem("PTN_MONTHAGE") = 0, "", item.DataItem("PTN_MONTHAGE")), CultureInfo.CurrentCulture))
@@ -746,8 +746,8 @@ Namespace ASP
         Public Sub __DataBind__control31(sender As Object, e As EventArgs)
             Dim literal As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             Dim item As RepeaterItem = CType(literal.BindingContainer, RepeaterItem)
-            literal.SetDataBoundString(0, Convert.ToString(item.DataItem("TheatreName"), CultureInfo.CurrentCulture))
-            literal.SetDataBoundString(1, Convert.ToString(item.DataItem("TheatreName"), CultureInfo.CurrentCulture))
+            literal.SetDataBoundString(0, System.Web.HttpUtility.HtmlEncode(Convert.ToString(item.DataItem("TheatreName"), CultureInfo.CurrentCulture)))
+            literal.SetDataBoundString(1, System.Web.HttpUtility.HtmlEncode(Convert.ToString(item.DataItem("TheatreName"), CultureInfo.CurrentCulture)))
         End Sub
 
         <DebuggerNonUserCode>
@@ -829,7 +829,7 @@ Namespace ASP
         Public Sub __DataBind__control36(sender As Object, e As EventArgs)
             Dim literal As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             Dim item As RepeaterItem = CType(literal.BindingContainer, RepeaterItem)
-            literal.SetDataBoundString(0, Convert.ToString(item.DataItem("Surgery"), CultureInfo.CurrentCulture))
+            literal.SetDataBoundString(0, System.Web.HttpUtility.HtmlEncode(Convert.ToString(item.DataItem("Surgery"), CultureInfo.CurrentCulture)))
         End Sub
 
         <DebuggerNonUserCode>
