@@ -222,6 +222,7 @@ Partial Public Class Theatre_ResourceApprovalMarking
 
             If datTo < datFrom Then
                 _genFn.RunScript(Me, "ShowError('Warning','Please select a valid date range');", True)
+                Exit Sub
             End If
             If Not hdnCode.Value = "" Then
                 dtBookedSurgeon = objTheatreBll.GetBookingListBytype(type, code, Trim(Session("HoCode")), datFrom, datTo)
@@ -299,6 +300,7 @@ Partial Public Class Theatre_ResourceApprovalMarking
         Catch ex As Exception
             Dim _genFn As New GenFunction
             _genFn.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFn.RunScript(Me, "ShowError('Error','Error happens');", True)
         End Try
     End Sub
 
