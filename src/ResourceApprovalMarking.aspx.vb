@@ -32,7 +32,6 @@ Partial Public Class Theatre_ResourceApprovalMarking
         dtFrom = dtTo.AddDays(-7)
         txtFrom.Value = dtFrom.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
         txtTo.Value = dtTo.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
-        Dim CalFrom As Object = Session("UserCode")
         lblname.Visible = False : lblname1.Visible = False
         txtName.Visible = False : txtANSName.Visible = False : txtCNName.Visible = False
         txtSNName.Visible = False : txtEQName.Visible = False
@@ -250,7 +249,6 @@ Partial Public Class Theatre_ResourceApprovalMarking
             Dim values As New THApprovalDTO
             Dim objTheatreBll As New TheaterBLL
             Dim genFun As New GenFunction
-            Dim Theaterdt As New DataTable
             Dim Theaterlist As List(Of THApprovalList) = New List(Of THApprovalList)
             Dim IsSaved As Boolean = False
             Dim IsAnyItemSelected As Boolean = False
