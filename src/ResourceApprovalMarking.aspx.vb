@@ -248,7 +248,6 @@ Partial Public Class Theatre_ResourceApprovalMarking
         Try
             Dim values As New THApprovalDTO
             Dim objTheatreBll As New TheaterBLL
-            Dim genFun As New GenFunction
             Dim Theaterlist As List(Of THApprovalList) = New List(Of THApprovalList)
             Dim IsSaved As Boolean = False
             Dim IsAnyItemSelected As Boolean = False
@@ -286,17 +285,16 @@ Partial Public Class Theatre_ResourceApprovalMarking
                 IsSaved = objTheatreBll.UpdateSurgeryApprovalMarking(values)
             Else
                 IsSaved = False
-                genFun.RunScript(Me, "ShowError('Warning','No Data to Save.');", False)
+                _genFn.RunScript(Me, "ShowError('Warning','No Data to Save.');", False)
             End If
             If IsSaved Then
-                genFun.RunScript(Me, "ShowError('Info','Surgery booking approved Successfully');", True)
+                _genFn.RunScript(Me, "ShowError('Info','Surgery booking approved Successfully');", True)
                 FillRepeater()
             Else
-                genFun.RunScript(Me, "ShowError('Warning','Sorry, Unable to save...Something went wrong');", False)
+                _genFn.RunScript(Me, "ShowError('Warning','Sorry, Unable to save...Something went wrong');", False)
             End If
 
         Catch ex As Exception
-            Dim _genFn As New GenFunction
             _genFn.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + Web.HttpContext.Current.Request.RawUrl, ex, "", "")
             _genFn.RunScript(Me, "ShowError('Error','Error happens');", True)
         End Try
@@ -346,7 +344,6 @@ Partial Public Class Theatre_ResourceApprovalMarking
             rptBookingList.DataSource = New DataTable
             rptBookingList.DataBind()
         Catch ex As Exception
-            Dim _genFn As New GenFunction
             _genFn.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
